@@ -115,7 +115,7 @@ Partial Public Class frmMAIN
         ' follow it to write them out.
         SaveFormSettings() : My.Settings.Save()
         ''MODUULE LEVEL SETTINGS ARE SAVED..DOCS ARE WRITTEN FROM THE SUB FORMS
-        Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit() 'Mono's Exit closes this form again
     End Sub
 
     ''' <summary>
@@ -153,7 +153,7 @@ Partial Public Class frmMAIN
     ''' While the panel is visible, the toolbar and grid are disabled so the cancel button is the
     ''' only control left to use. Hiding the panel reverses this.
     ''' </summary>
-    Private Sub panelProgress_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub panelProgress_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles panelProgress.VisibleChanged
         If panelProgress.Visible Then
             ' Cancelled is reset each time the panel appears, so an earlier cancel cannot stop the
             ' next job as soon as it starts.
@@ -180,7 +180,7 @@ Partial Public Class frmMAIN
     ''' cancelled. The button is then disabled, so Cancelled is set only once per showing of the
     ''' panel.
     ''' </summary>
-    Private Sub cmdCancelProgress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancelProgress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelProgress.Click
         lblMessage.Text = "Cancelling..." : lblMessage.Refresh()
         Cancelled = True : cmdCancelProgress.Enabled = False
     End Sub
@@ -463,7 +463,7 @@ Partial Public Class frmMAIN
     ''' Clearing first discards any existing sort. Artist is set first, so it is the primary key and
     ''' Title is the secondary one.
     ''' </summary>
-    Private Sub cmSortAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmSortAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSortAT.Click
         ugTitles.DisplayLayout.Bands(0).SortedColumns.Clear()
         ugTitles.DisplayLayout.Bands(0).Columns("Artist").SortIndicator = SortIndicator.Ascending
         ugTitles.DisplayLayout.Bands(0).Columns("Title").SortIndicator = SortIndicator.Ascending
@@ -473,7 +473,7 @@ Partial Public Class frmMAIN
     ''' This is the reverse of cmSortAT_Click. Title is set first as the primary key and Artist
     ''' second.
     ''' </summary>
-    Private Sub cmSortTA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmSortTA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSortTA.Click
         ugTitles.DisplayLayout.Bands(0).SortedColumns.Clear()
         ugTitles.DisplayLayout.Bands(0).Columns("Title").SortIndicator = SortIndicator.Ascending
         ugTitles.DisplayLayout.Bands(0).Columns("Artist").SortIndicator = SortIndicator.Ascending

@@ -28,7 +28,7 @@ Partial Public Class frmMAIN
 	''' Sorts by Artist, then Title, then DiscID. Clearing SortedColumns first drops any earlier
 	''' sort keys, and the order of the assignments below sets each column's precedence.
 	''' </summary>
-	Private Sub cmSortATD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmSortATD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSortATD.Click
 		ugTitles.DisplayLayout.Bands(0).SortedColumns.Clear()
 		ugTitles.DisplayLayout.Bands(0).Columns("Artist").SortIndicator = SortIndicator.Ascending
 		ugTitles.DisplayLayout.Bands(0).Columns("Title").SortIndicator = SortIndicator.Ascending
@@ -38,7 +38,7 @@ Partial Public Class frmMAIN
 	''' <summary>
 	''' Same as the Artist-first sort, but with Title as the primary key and Artist second.
 	''' </summary>
-	Private Sub cmSortTAD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmSortTAD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSortTAD.Click
 		ugTitles.DisplayLayout.Bands(0).SortedColumns.Clear()
 		ugTitles.DisplayLayout.Bands(0).Columns("Title").SortIndicator = SortIndicator.Ascending
 		ugTitles.DisplayLayout.Bands(0).Columns("Artist").SortIndicator = SortIndicator.Ascending
@@ -49,7 +49,7 @@ Partial Public Class frmMAIN
 	''' Sorts by DiscID alone; the clear removes Artist and Title as keys, so they no longer break
 	''' ties.
 	''' </summary>
-	Private Sub cmSortD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmSortD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSortD.Click
 		ugTitles.DisplayLayout.Bands(0).SortedColumns.Clear()
 		ugTitles.DisplayLayout.Bands(0).Columns("DiscID").SortIndicator = SortIndicator.Ascending
 	End Sub
@@ -58,12 +58,12 @@ Partial Public Class frmMAIN
 	''' Edit mode is a persisted setting that ModeChange applies to the interface. Key handling,
 	''' dragging, double clicks and the context menu also read the setting directly each time.
 	''' </summary>
-	Private Sub menuEditMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuEditMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuEditMode.Click
 		My.Settings.EditMode = True
 		ModeChange()
 	End Sub
 
-	Private Sub menuKJMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuKJMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuKJMode.Click
 		My.Settings.EditMode = False
 		ModeChange()
 	End Sub
@@ -73,7 +73,7 @@ Partial Public Class frmMAIN
 	''' this handler, so the column is hidden exactly when the item is unchecked. The View handlers
 	''' below follow the same pattern, one column each.
 	''' </summary>
-	Private Sub menuViewCP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuViewCP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuViewCP.Click
 		ugTitles.DisplayLayout.Bands(0).Columns("CP").Hidden = Not sender.checked
 	End Sub
 
@@ -97,15 +97,15 @@ Partial Public Class frmMAIN
 		ugTitles.DisplayLayout.Bands(0).Columns("FileType").Hidden = Not sender.checked
 	End Sub
 
-	Private Sub menuViewTitleFormat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuViewTitleFormat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuViewTitleFormat.Click
 		ugTitles.DisplayLayout.Bands(0).Columns("TitleFormat").Hidden = Not sender.checked
 	End Sub
 
-	Private Sub menuViewSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuViewSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuViewSize.Click
 		ugTitles.DisplayLayout.Bands(0).Columns("Size").Hidden = Not sender.checked
 	End Sub
 
-	Private Sub menuViewFullPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuViewFullPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuViewFullPath.Click
 		ugTitles.DisplayLayout.Bands(0).Columns("FullPath").Hidden = Not sender.checked
 	End Sub
 
@@ -113,7 +113,7 @@ Partial Public Class frmMAIN
 	''' Each font size handler stores the size, lets ChangeFontSize apply it, then sets the check
 	''' marks by hand so exactly one size item is checked, like a radio group.
 	''' </summary>
-	Private Sub menuFontSize12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuFontSize12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFontSize12.Click
 		My.Settings.FontSize = 12
 		ChangeFontSize()
 		menuFontSize12.Checked = True
@@ -123,7 +123,7 @@ Partial Public Class frmMAIN
 		menuFontSize6.Checked = False
 	End Sub
 
-	Private Sub menuFontSize10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuFontSize10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFontSize10.Click
 		My.Settings.FontSize = 10
 		ChangeFontSize()
 		menuFontSize12.Checked = False
@@ -133,7 +133,7 @@ Partial Public Class frmMAIN
 		menuFontSize6.Checked = False
 	End Sub
 
-	Private Sub menuFontSize8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuFontSize8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFontSize8.Click
 		My.Settings.FontSize = 8
 		ChangeFontSize()
 		menuFontSize12.Checked = False
@@ -143,7 +143,7 @@ Partial Public Class frmMAIN
 		menuFontSize6.Checked = False
 	End Sub
 
-	Private Sub menuFontSize7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuFontSize7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFontSize7.Click
 		My.Settings.FontSize = 7
 		ChangeFontSize()
 		menuFontSize12.Checked = False
@@ -153,7 +153,7 @@ Partial Public Class frmMAIN
 		menuFontSize6.Checked = False
 	End Sub
 
-	Private Sub menuFontSize6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuFontSize6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuFontSize6.Click
 		My.Settings.FontSize = 6
 		ChangeFontSize()
 		menuFontSize12.Checked = False
@@ -167,7 +167,7 @@ Partial Public Class frmMAIN
 	''' Resetting forces edit mode first, then restores the grid defaults, then reloads the form
 	''' settings, in that order.
 	''' </summary>
-	Private Sub menuGridDefaultSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuGridDefaultSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuGridDefaultSettings.Click
 		My.Settings.EditMode = True
 		ModeChange()
 		SetGridDefaults()
@@ -178,7 +178,7 @@ Partial Public Class frmMAIN
 	''' Cancelled is the shared flag, not a member of the dialog, and is read once the modal dialog
 	''' has closed; when it is True, no duplicate search runs.
 	''' </summary>
-	Private Sub menuSearchFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuSearchFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSearchFilter.Click
 		With New frmSearchFilter
 			.ShowDialog(Me)
 			If Cancelled = True Then Exit Sub
@@ -187,7 +187,7 @@ Partial Public Class frmMAIN
 		End With
 	End Sub
 
-	Private Sub menuStopSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuStopSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuStopSearch.Click
 		' Every piece of search state is cleared (the box, the built filter, the search text and
 		' the three search flags) before ShowData, so the refresh shows the unfiltered list rather
 		' than leftover duplicate-search results.
@@ -200,7 +200,7 @@ Partial Public Class frmMAIN
 		ShowData()
 	End Sub
 
-	Private Sub menuTools_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub menuTools_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuTools.Click
 		' SetContextMenu runs first so the items are enabled to match the selection. The popup is
 		' shown at the top of the grid; MousePosition is in screen coordinates, so the form's Left
 		' is subtracted to place it horizontally near the cursor.
@@ -212,7 +212,7 @@ Partial Public Class frmMAIN
 
 #Region " Complexity Override"
 
-	Private Sub menurensaTia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menurensaTia.Click
+	Private Sub menurensaTia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuiCroons.Click
 		Process.Start("http://www.rensaTia.com")
 	End Sub
 
@@ -432,7 +432,7 @@ Partial Public Class frmMAIN
 
 #Region " Play/Edit"
 
-	Private Sub cmPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmPlay.Click
 		' AddToPlayFolder with an empty argument supplies the file to play, and an empty result
 		' skips the launch. The path is opened through the shell, so the program registered for
 		' its file type plays it.
@@ -444,7 +444,7 @@ Partial Public Class frmMAIN
 		LastCommand = FPTs.Play
 	End Sub
 
-	Private Sub cmEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmEdit.Click
 		' GetRowValues loads the row's fields into shared variables (sArtist, sTitle, sDiscID,
 		' TitleFormat) that the edit dialog works on; the rename below reads them back after the
 		' dialog closes.
@@ -478,11 +478,11 @@ Partial Public Class frmMAIN
 	''' Each field command below only hands a progress caption and an FPTs operation code to
 	''' ProcessFiles, which does the work.
 	''' </summary>
-	Private Sub cmChangeArtist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmChangeArtist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmChangeArtist.Click
 		ProcessFiles("Renaming Artist Fields...", FPTs.ChangeArtist)
 	End Sub
 
-	Private Sub cmChangeTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmChangeTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmChangeTitle.Click
 		ProcessFiles("Renaming Title Fields...", FPTs.ChangeTitle)
 	End Sub
 
@@ -493,15 +493,15 @@ Partial Public Class frmMAIN
 	''' <summary>
 	''' The three DiscID commands differ only in their operation code.
 	''' </summary>
-	Private Sub cmChangeDiscIDLeft1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmChangeDiscIDLeft1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmChangeDiscIDLeft1.Click
 		ProcessFiles("Changing DiscIDs...", FPTs.ChangeDiscID_1Dash)
 	End Sub
 
-	Private Sub cmChangeDiscIDLeft2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmChangeDiscIDLeft2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmChangeDiscIDLeft2.Click
 		ProcessFiles("Changing DiscIDs...", FPTs.ChangeDiscID_2Dash)
 	End Sub
 
-	Private Sub cmChangeDiscIDEntire_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmChangeDiscIDEntire_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmChangeDiscIDEntire.Click
 		ProcessFiles("Changing DiscIDs...", FPTs.ChangeDiscID_Entire)
 	End Sub
 
@@ -509,15 +509,15 @@ Partial Public Class frmMAIN
 
 #Region " Swaps/Appends"
 
-	Private Sub cmSwapDA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmSwapDA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSwapDA.Click
 		ProcessFiles("Swapping DiscID and Artist...", FPTs.SwapAD)
 	End Sub
 
-	Private Sub cmSwapDT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmSwapDT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSwapDT.Click
 		ProcessFiles("Swapping DiscID and Title...", FPTs.SwapTD)
 	End Sub
 
-	Private Sub cmSwapAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmSwapAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSwapAT.Click
 		' Same operation as the S key in edit mode.
 		ProcessFiles("Swapping Title and Artist...", FPTs.SwapAT)
 	End Sub
@@ -530,7 +530,7 @@ Partial Public Class frmMAIN
 		ProcessFiles("Shifting Fields Right...", FPTs.ShiftRight)
 	End Sub
 
-	Private Sub cmSplit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmSplit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSplit.Click
 		ProcessFiles("Splitting Fields...", FPTs.SplitField)
 	End Sub
 
@@ -634,7 +634,7 @@ Partial Public Class frmMAIN
 
 #Region " Replace/Trim"
 
-	Private Sub cmReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmReplace.Click
 		ProcessFiles("Replacing Text...", FPTs.Replace)
 	End Sub
 
@@ -662,19 +662,19 @@ Partial Public Class frmMAIN
 
 #Region " Move"
 
-	Private Sub cmCommitCP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmCommitCP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmCommitCP.Click
 		ProcessFiles("Committing CP Changes...", FPTs.CommitCPChanges)
 	End Sub
 
-	Private Sub cmCopyFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmCopyFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmCopyFiles.Click
 		ProcessFiles("Copying Files...", FPTs.Copy)
 	End Sub
 
-	Private Sub cmMoveFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmMoveFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmMoveFiles.Click
 		ProcessFiles("Moving Files...", FPTs.Move)
 	End Sub
 
-	Private Sub cmDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmDelete.Click
 		'Ask for verification first
 		If MsgBox("Are you sure you want to DELETE the selected file(s)?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Confirm") = Windows.Forms.DialogResult.No Then Exit Sub
 
@@ -686,7 +686,7 @@ Partial Public Class frmMAIN
 
 #Region " Utilities"
 
-	Private Sub cmExportConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmExportConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmExportConvert.Click
 		With New frmExport
 			frmExport.ShowDialog(Me)
 		End With
@@ -702,7 +702,7 @@ Partial Public Class frmMAIN
 		End If
 	End Sub
 
-	Private Sub cmSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSelectAll.Click
 		' Adds every row to the selection in one call rather than row by row.
 		ugTitles.Selected.Rows.AddRange(ugTitles.Rows.All)
 	End Sub

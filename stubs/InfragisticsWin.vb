@@ -70,7 +70,7 @@ Namespace Infragistics.Win.Misc
 
         Public Property Appearance As Infragistics.Win.Appearance
             Get
-                If _appearance Is Nothing Then Appearance = New Infragistics.Win.Appearance
+                If _appearance Is Nothing Then Me.Appearance = New Infragistics.Win.Appearance
                 Return _appearance
             End Get
             Set(ByVal value As Infragistics.Win.Appearance)

@@ -403,7 +403,7 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Public Property CellAppearance As Infragistics.Win.Appearance
             Get
-                If _cellAppearance Is Nothing Then CellAppearance = New Infragistics.Win.Appearance
+                If _cellAppearance Is Nothing Then Me.CellAppearance = New Infragistics.Win.Appearance
                 Return _cellAppearance
             End Get
             Set(ByVal value As Infragistics.Win.Appearance)
@@ -415,7 +415,7 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Public Property HeaderAppearance As Infragistics.Win.Appearance
             Get
-                If _headerAppearance Is Nothing Then HeaderAppearance = New Infragistics.Win.Appearance
+                If _headerAppearance Is Nothing Then Me.HeaderAppearance = New Infragistics.Win.Appearance
                 Return _headerAppearance
             End Get
             Set(ByVal value As Infragistics.Win.Appearance)
