@@ -13,14 +13,57 @@ Friend Module Ui
         modMain.UnZipPath = Folder("TempUnZip")
         modMain.ListXMLPath = Path.Combine(Folder("List"), "ListXML.xml")
         modUpgradeOldConfig.ConfigPath = Path.Combine(Folder("Config"), "Config.ini")
+        UseLicenceStandIn()
         modMain.dtFiles.Clear()
         modMain.bDupSearch = False
         modMain.bDDupSearch = False
         modWebServices.VersionCheck()
         Dim f As New frmMAIN
+        If Environment.GetEnvironmentVariable("DBG") IsNot Nothing Then
+            Dim t As New Timer With {.Interval = 1000}
+            AddHandler t.Tick, Sub()
+                                   IO.File.AppendAllText("/tmp/dbg.txt", String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType().Name & ":" & x.Visible & ":" & x.Text)) & vbLf)
+                                   For Each b In modMain.colBadFiles
+                                       IO.File.AppendAllText("/tmp/dbg.txt", "  " & b.Name & "=" & b.ErrorMessage & vbLf)
+                                   Next
+                               End Sub
+            t.Start()
+        End If
         f.Show()
         Pump()
+        UseLicenceStandIn() ' again: LoadSettings' upgrade reloads the settings
         Return f
+    End Function
+
+    ''' <summary>Points the licence service setting at the stand-in on this machine (README).</summary>
+    Friend Sub UseLicenceStandIn()
+        GARRONO.My.MySettings.Default("KJ_File_Manager_com_galriro_www_WebServices") = "http://127.0.0.1:8731/webservices.asmx"
+    End Sub
+
+    ''' <summary>Closes the main window; its Application.Exit posts a quit message that the pump takes.</summary>
+    Friend Sub CloseMain(ByVal f As frmMAIN)
+        f.Close()
+        Pump()
+    End Sub
+
+    ''' <summary>Open Folder: the Import Titles dialog answered with these choices.</summary>
+    Friend Sub Import(ByVal f As frmMAIN, ByVal dir As String, Optional ByVal format As TitleFormats = TitleFormats.MP3G_Standard,
+                      Optional ByVal safeName As Boolean = False, Optional ByVal subFolders As Boolean = False, Optional ByVal testZips As Boolean = True)
+        Answer(Of frmImportTitles)(Sub(d)
+                                       d.lblPath.Text = dir
+                                       d.ddlTitleFormat.SelectedIndex = format
+                                       d.cbSafeName.Checked = safeName
+                                       d.cbSubFolders.Checked = subFolders
+                                       d.cbTestZips.Checked = testZips
+                                       d.cmdOK.PerformClick()
+                                   End Sub)
+        f.menuOpenFolder.PerformClick()
+        Pump()
+    End Sub
+
+    ''' <summary>The grid's column of values in display order.</summary>
+    Friend Function Column(ByVal f As frmMAIN, ByVal key As String) As String()
+        Return Enumerable.Range(0, f.ugTitles.Rows.Count).Select(Function(i) CStr(f.ugTitles.Rows(i).Cells(key).Value)).ToArray()
     End Function
 
     ''' <summary>A new empty folder under the test run's temporary folder.</summary>
@@ -43,7 +86,9 @@ Friend Module Ui
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If f.Visible AndAlso fits(f) Then
                                        t.Stop()
-                                       act(f)
+                                       ' Posted, so a dialog the act opens does not run inside this Tick (Mono fires no timers there).
+                                       Dim target As Form = f
+                                       f.BeginInvoke(New MethodInvoker(Sub() act(target)))
                                        Exit For
                                    End If
                                Next
@@ -61,7 +106,9 @@ Friend Module Ui
         Dim seen As String = Nothing
         Answer(Function(f) f.GetType().Name.Contains("MessageBox"),
                Sub(f)
-                   seen = f.Text & " " & String.Join(" ", AllControls(f).Select(Function(c) c.Text))
+                   ' Mono's message box draws its text itself: read it from the form's string fields.
+                   seen = f.Text & " " & String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                       Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) fi.GetValue(f)))
                    AllControls(f).OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = button).PerformClick()
                End Sub)
         Return Function() seen

@@ -36,6 +36,7 @@ Module Program
         Dim soap As XNamespace = "http://schemas.xmlsoap.org/soap/envelope/"
         Dim operation As String = request.Root.Element(soap + "Body").Elements().First().Name.LocalName
 
+        Console.WriteLine("Request: " & operation)
         Dim result As XElement
         Select Case operation
             Case "VersionCheck"
