@@ -22,10 +22,11 @@ Public Class frmActivate
         ' Only a successful answer leaves trial mode.
         If rm IsNot Nothing AndAlso rm.Success Then Licensed = True
         MsgBox(If(rm Is Nothing, "", rm.Message), MsgBoxStyle.Information, "Activation")
-        If Licensed Then Me.Dispose()
+        If Licensed Then Me.Close() : Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

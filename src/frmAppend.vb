@@ -12,12 +12,14 @@ Public Class frmAppend
         sAppendText = txtAppend.Text
         bAppendEnd = rbEnd.Checked
         sAppendField = ddlField.SelectedItem.ToString
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' Tells the caller OK was not pressed, since both buttons just dispose the form.
         Cancelled = True
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -21,6 +21,7 @@ Public Class frmBadFiles
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -57,6 +58,7 @@ Public Class frmBadFiles
         Else
             sMoveBadFilesPath = FolderBrowserDialog1.SelectedPath
             bMoveBadFiles = True
+            Me.Close()
             Me.Dispose()
         End If
     End Sub

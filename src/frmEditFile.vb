@@ -29,6 +29,7 @@ Public Class frmEditFile
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Cancelled = True
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -53,6 +54,8 @@ Public Class frmEditFile
 
         ' Reached only after every enabled field has passed the check.
         Cancelled = False
+
+        Me.Close()
 
         Me.Dispose()
 

@@ -21,6 +21,7 @@ Public Class frmExport
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' Only this button sets Cancelled to True; Load resets it.
         Cancelled = True
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -64,6 +65,8 @@ Public Class frmExport
         My.Settings.ExportFileType = ddlFileType.SelectedIndex
 
         My.Settings.ExportCommaFlip = cbCommaFlip.Checked
+
+        Me.Close()
 
         Me.Dispose()
     End Sub

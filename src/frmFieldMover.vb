@@ -21,10 +21,12 @@ Public Class frmFieldMover
         FM_ddlMoveField = ddlMoveField.SelectedIndex
         FM_ddlAppendInsert = ddlAppendInsert.SelectedIndex
         FM_ddlDestinationField = ddlDestinationField.SelectedIndex
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

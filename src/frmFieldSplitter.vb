@@ -29,11 +29,15 @@ Public Class frmFieldSplitter
     AppendInsert = ddlAppendInsert.SelectedIndex
     DestinationField = ddlDestinationField.SelectedIndex
 
+    Me.Close()
+
     Me.Dispose()
 
   End Sub
 
   Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+
+    Me.Close()
 
     Me.Dispose()
 

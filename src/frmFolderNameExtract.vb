@@ -27,6 +27,7 @@ Public Class frmFolderNameExtract
         End If
 
         Cancelled = False
+        Me.Close()
         Me.Dispose()
 
     End Sub
@@ -34,6 +35,7 @@ Public Class frmFolderNameExtract
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
         Cancelled = True
+        Me.Close()
         Me.Dispose()
 
     End Sub

@@ -88,6 +88,7 @@ Public Class frmImportTitles
         My.Settings.Save() 'save settings
 
         modMain.Cancelled = False
+        Me.Close()
         Me.Dispose()
 
     End Sub
@@ -95,6 +96,7 @@ Public Class frmImportTitles
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
         modMain.Cancelled = True
+        Me.Close()
         Me.Dispose()
 
     End Sub

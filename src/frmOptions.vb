@@ -18,12 +18,15 @@ Public Class frmOptions
         My.Settings.AutoWriteMP3IDTags = cbAutoWriteMP3IDTags.Checked
         My.Settings.Save()
 
+        Me.Close()
+
         Me.Dispose()
 
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' Closes without saving, so stored settings stay as they were.
+        Me.Close()
         Me.Dispose()
     End Sub
 

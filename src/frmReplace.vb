@@ -17,11 +17,13 @@ Public Class frmReplace
         sReplaceText = txtFind.Text
         sReplaceWith = txtReplace.Text
         Cancelled = False
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Cancelled = True
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -5,11 +5,13 @@ Public Class frmSearchFilter
         bDupSearch = rbArtistTitle.Checked
         bDDupSearch = rbArtistTitleDiscID.Checked
         Cancelled = False
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Cancelled = True
+        Me.Close()
         Me.Dispose()
     End Sub
 

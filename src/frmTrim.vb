@@ -25,11 +25,13 @@ Public Class frmTrim
 
         ' The choices are kept in modMain fields rather than on the form, so they remain readable
         ' after Dispose.
+        Close()
         Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Cancelled = True
+        Close()
         Dispose()
     End Sub
 

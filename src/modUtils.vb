@@ -34,6 +34,14 @@ Module modUtils
         Return MyFile.Exists
     End Function
 
+    ''' <summary>
+    ''' Rename for the program's renames: Windows lets a file be renamed to its own name, Mono's
+    ''' Rename throws "file already exists", so an unchanged name is left as it is.
+    ''' </summary>
+    Friend Sub Rename(ByVal OldPath As String, ByVal NewPath As String)
+        If Path.GetFullPath(OldPath) <> Path.GetFullPath(NewPath) Then FileSystem.Rename(OldPath, NewPath)
+    End Sub
+
     Public Sub SendMailOneAttachment(ByVal From As String, ByVal sendTo As String, ByVal Subject _
                                      As String, ByVal Body As String, Optional ByVal AttachmentFile _
                                      As String = "", Optional ByVal CC As String = "", Optional _

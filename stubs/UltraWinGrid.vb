@@ -296,6 +296,12 @@ Namespace Infragistics.Win.UltraWinGrid
             MyBase.OnMouseUp(e)
         End Sub
 
+        Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+            ' Enter reaches KeyDown (the program edits or plays with it) instead of moving the current row.
+            If (keyData And Keys.KeyCode) = Keys.Enter Then Return False
+            Return MyBase.ProcessDialogKey(keyData)
+        End Function
+
         Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
             ' Enter and Delete are the program's own keys (edit, delete), not the DataGridView's.
             If e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Delete Then Return False
@@ -325,6 +331,15 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim wasAscending As Boolean = col.SortIndicator = SortIndicator.Ascending
             If (ModifierKeys And Keys.Control) = 0 Then band.SortedColumns.Clear()
             col.SortIndicator = If(wasAscending, SortIndicator.Descending, SortIndicator.Ascending)
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            ' Mono's DataGridView fails to dispose while bound rows are selected: unbind first.
+            If disposing Then
+                _syncing = True
+                MyBase.DataSource = Nothing
+            End If
+            MyBase.Dispose(disposing)
         End Sub
 
         Protected Overrides Sub OnDataError(ByVal displayErrorDialogIfNoHandler As Boolean, ByVal e As DataGridViewDataErrorEventArgs)

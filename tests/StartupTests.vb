@@ -1,10 +1,14 @@
 Imports GARRONO
 
+''' <summary>Jobs 1 and 2: start and close.</summary>
 Public Class StartupTests
 
     <Fact>
-    Public Sub MainWindowLoadsWithTheGridBoundAndAllColumnsInTrialMode()
-        Dim f = StartMain()
+    Public Sub StartLoadsTheMainWindowInTrialModeReadsOldSettingsAndEmptiesTempFolders()
+        Dim f = StartMain(prepare:=Sub()
+                                       File.WriteAllText(Path.Combine(modMain.PlayPath, "old.mp3"), "x")
+                                       File.WriteAllLines(modUpgradeOldConfig.ConfigPath, {"[Grid]", "FontSize=10"})
+                                   End Sub)
         Try
             Assert.False(modWebServices.Licensed)
             Assert.Same(modMain.dtFiles, f.ugTitles.DataSource)
@@ -13,48 +17,44 @@ Public Class StartupTests
             Next
             Assert.True(f.ugTitles.DisplayLayout.Bands(0).Columns("FilesID").Hidden)
             Assert.Equal("Total: 0", f.lblTotal.Text)
+            Assert.Empty(Directory.GetFiles(modMain.PlayPath))
+            Assert.False(File.Exists(modUpgradeOldConfig.ConfigPath))
+            Assert.True(f.menuFontSize10.Checked)
+            ' The splash closes itself.
+            Dim splash = Application.OpenForms.OfType(Of frmSplash).Single()
+            Dim until As Date = Now.AddSeconds(5)
+            Do While Not splash.IsDisposed AndAlso Now < until
+                Pump()
+                Threading.Thread.Sleep(50)
+            Loop
+            Assert.True(splash.IsDisposed)
         Finally
             CloseMain(f)
         End Try
     End Sub
 
     <Fact>
-    Public Sub SortAndViewItemsChangeTheGrid()
-        Dim dir As String = Folder("Sort")
-        MakeSong(dir, "SC2-01 - Abba - Waterloo")
-        MakeSong(dir, "SC1-01 - Queen - Innuendo")
-        MakeSong(dir, "SC3-01 - Blondie - Atomic")
+    Public Sub CloseKeepsLayoutForTheNextStartButSavesNoListInTrialMode()
+        Dim dir As String = Folder("Close")
+        MakeSong(dir, "SC1-01 - Abba - Waterloo")
         Dim f = StartMain()
-        Try
-            Import(f, dir)
-            f.cmSortD.PerformClick()
-            Assert.Equal({"SC1-01", "SC2-01", "SC3-01"}, Column(f, "DiscID"))
-            f.cmSortTA.PerformClick()
-            Assert.Equal({"Atomic", "Innuendo", "Waterloo"}, Column(f, "Title"))
-            f.menuViewArtist.PerformClick()
-            Assert.True(f.ugTitles.DisplayLayout.Bands(0).Columns("Artist").Hidden)
-            f.menuViewSize.PerformClick()
-            Assert.True(f.ugTitles.DisplayLayout.Bands(0).Columns("Size").Hidden)
-        Finally
-            CloseMain(f)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub AReopenedWindowKeepsColumnWidthFontSizeAndSort()
-        Dim f = StartMain()
+        GARRONO.My.MySettings.Default.AutoLoadAndSaveList = True
+        Import(f, dir)
         f.ugTitles.DisplayLayout.Bands(0).Columns("Artist").Width = 321
         f.menuFontSize12.PerformClick()
         f.cmSortTAD.PerformClick()
+        f.menuKJMode.PerformClick()
         CloseMain(f)
+        Assert.False(File.Exists(modMain.ListXMLPath))
 
         f = StartMain(resetSettings:=False)
         Try
             Assert.Equal(321, f.ugTitles.DisplayLayout.Bands(0).Columns("Artist").Width)
             Assert.Equal(12.0F, f.ugTitles.DisplayLayout.Override.CellAppearance.FontData.SizeInPoints)
             Assert.True(f.menuFontSize12.Checked)
-            Assert.Equal("Title", f.ugTitles.DisplayLayout.Bands(0).SortedColumns(0).Key)
-            Assert.Equal(3, f.ugTitles.DisplayLayout.Bands(0).SortedColumns.Count)
+            Assert.Equal({"Title", "Artist", "DiscID"}, f.ugTitles.DisplayLayout.Bands(0).SortedColumns.Select(Function(c) c.Key).ToArray())
+            Assert.True(f.menuKJMode.Checked)
+            Assert.Equal(0, f.ugTitles.Rows.Count)
         Finally
             CloseMain(f)
         End Try

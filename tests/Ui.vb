@@ -1,11 +1,10 @@
-Imports System.Windows.Forms
 Imports GARRONO
 
 ''' <summary>Drives the program as a user does: the main window as Sub Main starts it, dialogs answered.</summary>
 Friend Module Ui
 
     ''' <summary>Default settings and an empty list, then Sub Main's steps up to the shown main window.</summary>
-    Friend Function StartMain(Optional ByVal resetSettings As Boolean = True) As frmMAIN
+    Friend Function StartMain(Optional ByVal resetSettings As Boolean = True, Optional ByVal prepare As Action = Nothing) As frmMAIN
         If resetSettings Then GARRONO.My.MySettings.Default.Reset()
         ' The program's folders sit beside the running program, here the test runner: use the test's own.
         modMain.PlayPath = Folder("TempPlay")
@@ -14,6 +13,7 @@ Friend Module Ui
         modMain.ListXMLPath = Path.Combine(Folder("List"), "ListXML.xml")
         modUpgradeOldConfig.ConfigPath = Path.Combine(Folder("Config"), "Config.ini")
         UseLicenceStandIn()
+        If prepare IsNot Nothing Then prepare()
         modMain.dtFiles.Clear()
         modMain.bDupSearch = False
         modMain.bDDupSearch = False
@@ -43,6 +43,22 @@ Friend Module Ui
     ''' <summary>Closes the main window; its Application.Exit posts a quit message that the pump takes.</summary>
     Friend Sub CloseMain(ByVal f As frmMAIN)
         f.Close()
+        Pump()
+    End Sub
+
+    ''' <summary>A key press on the control as Windows Forms delivers it (dialog keys, key preview, KeyDown).</summary>
+    Friend Sub Press(ByVal c As Control, ByVal key As Keys, Optional ByVal ch As Char = Nothing)
+        Dim wndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim m As Message = Message.Create(c.Handle, &H100, New IntPtr(CInt(key)), IntPtr.Zero)
+        If Not c.PreProcessMessage(m) Then wndProc.Invoke(c, New Object() {m})
+        ' The character a key types (WM_CHAR, for KeyPress).
+        If ch <> Nothing Then wndProc.Invoke(c, New Object() {Message.Create(c.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)})
+        Pump()
+    End Sub
+
+    ''' <summary>A mouse click on a control that has no PerformClick (the search labels).</summary>
+    Friend Sub ClickOn(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
         Pump()
     End Sub
 
@@ -82,16 +98,17 @@ Friend Module Ui
     ''' <summary>Until the test ends, the first open form that fits is handed to act (for modal dialogs).</summary>
     Friend Sub Answer(ByVal fits As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         Dim t As New Timer With {.Interval = 50}
+        Dim seen As Form = Nothing
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Visible AndAlso fits(f) Then
-                                       t.Stop()
-                                       ' Posted, so a dialog the act opens does not run inside this Tick (Mono fires no timers there).
-                                       Dim target As Form = f
-                                       f.BeginInvoke(New MethodInvoker(Sub() act(target)))
-                                       Exit For
-                                   End If
-                               Next
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso fits(x))
+                               ' Acts on the second sighting, once the dialog's Load (which may pump messages) is over.
+                               If f Is Nothing OrElse f IsNot seen Then
+                                   seen = f
+                                   Exit Sub
+                               End If
+                               t.Stop()
+                               ' Posted, so a dialog the act opens does not run inside this Tick (Mono fires no timers there).
+                               f.BeginInvoke(New MethodInvoker(Sub() act(f)))
                            End Sub
         t.Start()
     End Sub
