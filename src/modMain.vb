@@ -107,6 +107,11 @@ Module modMain
         ' flag stops it from running again and overwriting later changes.
         If My.Settings.SettingsUpgraded = False Then
             My.Settings.Upgrade()
+            ' Mono saves a setting still at its default as an empty value ("Artist" comes back as
+            ' ""), so each user setting is assigned its own value before the first save.
+            For Each p As System.Configuration.SettingsProperty In My.Settings.Properties
+                If p.Attributes.ContainsKey(GetType(System.Configuration.UserScopedSettingAttribute)) Then My.Settings(p.Name) = My.Settings(p.Name)
+            Next
             My.Settings.SettingsUpgraded = True
             My.Settings.Save()
 

@@ -182,6 +182,8 @@ Namespace Infragistics.Win.UltraWinGrid
             For Each c As UltraGridColumn In DisplayLayout.Bands(0).SortedColumns
                 keys.Add("[" & c.Key & "]" & If(c.SortIndicator = SortIndicator.Descending, " DESC", " ASC"))
             Next
+            ' Cleared first: an unchanged sort string would not re-sort rows added since.
+            View.Sort = ""
             View.Sort = String.Join(", ", keys)
         End Sub
 

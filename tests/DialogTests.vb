@@ -44,7 +44,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub OldConfigValuesAreCopiedAndTheFileDeleted()
-        GARRONO.My.MySettings.Default.Reset()
+        ResetSettings()
         modUpgradeOldConfig.ConfigPath = Path.Combine(Folder("Config"), "Config.ini")
         File.WriteAllLines(modUpgradeOldConfig.ConfigPath,
             {"[Import]", "ImportPath=/music/karaoke", "TitleFormat=4", "[Grid]", "FontSize=not a number", "NoSuchSetting=1", "EditMode=False"})

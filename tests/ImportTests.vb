@@ -44,7 +44,6 @@ Public Class ImportTests
         Dim f = StartMain()
         Try
             Import(f, dir, format:=TitleFormats.MP3_AT, safeName:=True)
-            f.cmSortAT.PerformClick()
             Assert.Equal({"Abba", "Queen"}, Column(f, "Artist"))
             Assert.Equal({"Waterloo", "Innuendo"}, Column(f, "Title"))
             Assert.Equal({"", ""}, Column(f, "DiscID"))

@@ -5,7 +5,7 @@ Friend Module Ui
 
     ''' <summary>Default settings and an empty list, then Sub Main's steps up to the shown main window.</summary>
     Friend Function StartMain(Optional ByVal resetSettings As Boolean = True, Optional ByVal prepare As Action = Nothing) As frmMAIN
-        If resetSettings Then GARRONO.My.MySettings.Default.Reset()
+        If resetSettings Then Ui.ResetSettings()
         ' The program's folders sit beside the running program, here the test runner: use the test's own.
         modMain.PlayPath = Folder("TempPlay")
         modMain.ZipPath = Folder("TempZip")
@@ -34,6 +34,17 @@ Friend Module Ui
         UseLicenceStandIn() ' again: LoadSettings' upgrade reloads the settings
         Return f
     End Function
+
+    ''' <summary>Every user setting back to its default, as on a new machine (Mono's Reset keeps saved values).</summary>
+    Friend Sub ResetSettings()
+        Dim settings = GARRONO.My.MySettings.Default
+        For Each p As Configuration.SettingsProperty In settings.Properties
+            If p.Attributes.ContainsKey(GetType(Configuration.UserScopedSettingAttribute)) Then
+                settings(p.Name) = ComponentModel.TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
+            End If
+        Next
+        settings.Save()
+    End Sub
 
     ''' <summary>Points the licence service setting at the stand-in on this machine (README).</summary>
     Friend Sub UseLicenceStandIn()
