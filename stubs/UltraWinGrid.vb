@@ -97,6 +97,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private _syncing, _userSelecting As Boolean
         Private _dragBox As Rectangle = Rectangle.Empty
         Private ReadOnly _selectedRows As New HashSet(Of DataRow)
+        Private ReadOnly _selectionOrder As New List(Of DataRow)
 
         Public Event DoubleClickRow(ByVal sender As Object, ByVal e As DoubleClickRowEventArgs)
         Public Event AfterSelectChange(ByVal sender As Object, ByVal e As AfterSelectChangeEventArgs)
@@ -142,6 +143,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     Next
                 End If
                 ApplySort()
+                DropRemovedRowsFromSelection()
                 MyBase.DataSource = value
                 SyncSelection()
             End Set
@@ -187,12 +189,16 @@ Namespace Infragistics.Win.UltraWinGrid
             View.Sort = String.Join(", ", keys)
         End Sub
 
-        ''' <summary>The selected rows that the bound view shows, in display order.</summary>
+        ''' <summary>
+        ''' The selected rows that the bound view shows, in display order as they were selected: a row
+        ''' keeps its place among them when a change of its values moves it in the sorted view.
+        ''' </summary>
         Friend Function SelectedInDisplayOrder() As List(Of UltraGridRow)
             Dim list As New List(Of UltraGridRow)
             If View Is Nothing OrElse _selectedRows.Count = 0 Then Return list
-            For Each rv As DataRowView In View
-                If _selectedRows.Contains(rv.Row) Then list.Add(New UltraGridRow(Me, rv.Row))
+            Dim shown As New HashSet(Of DataRow)(View.Cast(Of DataRowView).Select(Function(rv) rv.Row))
+            For Each r As DataRow In _selectionOrder
+                If shown.Contains(r) Then list.Add(New UltraGridRow(Me, r))
             Next
             Return list
         End Function
@@ -206,11 +212,14 @@ Namespace Infragistics.Win.UltraWinGrid
             For Each r As DataRow In rows
                 If Not value Then
                     _selectedRows.Remove(r)
+                    _selectionOrder.Remove(r)
                 ElseIf DisplayLayout.Override.SelectTypeRow = SelectType.Extended OrElse _selectedRows.Count = 0 Then
-                    _selectedRows.Add(r)
+                    If _selectedRows.Add(r) Then _selectionOrder.Add(r)
                 ElseIf rows.Count = 1 Then
                     _selectedRows.Clear()
+                    _selectionOrder.Clear()
                     _selectedRows.Add(r)
+                    _selectionOrder.Add(r)
                 End If
             Next
             SyncSelection()
@@ -219,14 +228,30 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Friend Sub ClearSelected()
             _selectedRows.Clear()
+            _selectionOrder.Clear()
             SyncSelection()
             RaiseEvent AfterSelectChange(Me, New AfterSelectChangeEventArgs)
+        End Sub
+
+        ''' <summary>
+        ''' Mono's DataGridView keeps rows it has taken out of the grid in its list of selected rows,
+        ''' and then fails on them ("The row has not been added to a DataGridView control"): drop them.
+        ''' </summary>
+        Private Sub DropRemovedRowsFromSelection()
+            Dim selected As Object = GetType(DataGridView).GetField("selected_rows", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me)
+            If selected Is Nothing Then Exit Sub
+            Dim list As ArrayList = CType(selected.GetType().GetProperty("List", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(selected), ArrayList)
+            For i As Integer = list.Count - 1 To 0 Step -1
+                Dim r As DataGridViewRow = CType(list(i), DataGridViewRow)
+                If r.DataGridView Is Nothing OrElse r.Index < 0 OrElse r.Index >= MyBase.Rows.Count OrElse MyBase.Rows(r.Index) IsNot r Then list.RemoveAt(i)
+            Next
         End Sub
 
         ''' <summary>Shows the grid's own selection on the DataGridView rows.</summary>
         Private Sub SyncSelection()
             If _syncing Then Exit Sub
             _syncing = True
+            DropRemovedRowsFromSelection()
             Try
                 For Each r As DataGridViewRow In MyBase.Rows
                     Dim rv As DataRowView = TryCast(r.DataBoundItem, DataRowView)
@@ -246,9 +271,10 @@ Namespace Infragistics.Win.UltraWinGrid
                 Exit Sub
             End If
             _selectedRows.Clear()
-            For Each r As DataGridViewRow In SelectedRows
+            _selectionOrder.Clear()
+            For Each r As DataGridViewRow In SelectedRows.Cast(Of DataGridViewRow).OrderBy(Function(x) x.Index)
                 Dim rv As DataRowView = TryCast(r.DataBoundItem, DataRowView)
-                If rv IsNot Nothing Then _selectedRows.Add(rv.Row)
+                If rv IsNot Nothing AndAlso _selectedRows.Add(rv.Row) Then _selectionOrder.Add(rv.Row)
             Next
             RaiseEvent AfterSelectChange(Me, New AfterSelectChangeEventArgs)
         End Sub
@@ -256,6 +282,11 @@ Namespace Infragistics.Win.UltraWinGrid
         Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
             MyBase.OnDataBindingComplete(e)
             SyncSelection()
+        End Sub
+
+        Protected Overrides Sub OnRowsRemoved(ByVal e As DataGridViewRowsRemovedEventArgs)
+            DropRemovedRowsFromSelection()
+            MyBase.OnRowsRemoved(e)
         End Sub
 
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
@@ -339,6 +370,7 @@ Namespace Infragistics.Win.UltraWinGrid
             ' Mono's DataGridView fails to dispose while bound rows are selected: unbind first.
             If disposing Then
                 _syncing = True
+                DropRemovedRowsFromSelection()
                 MyBase.DataSource = Nothing
             End If
             MyBase.Dispose(disposing)
@@ -675,7 +707,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
-        ''' <summary>Selected rows in display order.</summary>
+        ''' <summary>Selected rows in display order (as they were selected).</summary>
         Default Public ReadOnly Property Item(ByVal index As Integer) As UltraGridRow
             Get
                 Return _grid.SelectedInDisplayOrder()(index)

@@ -55,6 +55,11 @@ Friend Module Ui
     Friend Sub CloseMain(ByVal f As frmMAIN)
         f.Close()
         Pump()
+        ' Answers a test left unused must not answer the next test's dialogs.
+        For Each t In answers
+            t.Dispose()
+        Next
+        answers.Clear()
     End Sub
 
     ''' <summary>A key press on the control as Windows Forms delivers it (dialog keys, key preview, KeyDown).</summary>
@@ -64,6 +69,46 @@ Friend Module Ui
         If Not c.PreProcessMessage(m) Then wndProc.Invoke(c, New Object() {m})
         ' The character a key types (WM_CHAR, for KeyPress).
         If ch <> Nothing Then wndProc.Invoke(c, New Object() {Message.Create(c.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)})
+        Pump()
+    End Sub
+
+    ''' <summary>Answers the next input box titled title with the text (Mono's input box: title as Text, AcceptButton).</summary>
+    Friend Sub AnswerInput(ByVal title As String, ByVal text As String)
+        Answer(Function(f) f.Text = title AndAlso f.AcceptButton IsNot Nothing,
+               Sub(f)
+                   AllControls(f).OfType(Of TextBox)().First().Text = text
+                   DirectCast(f.AcceptButton, Button).PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>Imports the songs (MP3+G pairs named "DiscID - Artist - Title") from a new folder.</summary>
+    Friend Function ImportSongs(ByVal f As frmMAIN, ByVal name As String, ParamArray songs() As String) As String
+        Dim dir As String = Folder(name)
+        For Each song In songs
+            MakeSong(dir, song)
+        Next
+        Import(f, dir)
+        Return dir
+    End Function
+
+    ''' <summary>Selects the rows whose DiscID is given, as clicking them with Ctrl does.</summary>
+    Friend Sub SelectRows(ByVal f As frmMAIN, ParamArray discIDs() As String)
+        f.ugTitles.Selected.Rows.Clear()
+        For i As Integer = 0 To f.ugTitles.Rows.Count - 1
+            If discIDs.Contains(CStr(f.ugTitles.Rows(i).Cells("DiscID").Value)) Then f.ugTitles.Rows(i).Selected = True
+        Next
+    End Sub
+
+    ''' <summary>The .mp3 files in the folder, without extension, sorted.</summary>
+    Friend Function Songs(ByVal dir As String) As String()
+        Return Directory.GetFiles(dir, "*.mp3").Select(Function(p) Path.GetFileNameWithoutExtension(p)).OrderBy(Function(n) n).ToArray()
+    End Function
+
+    ''' <summary>A context menu command, as a user runs it: the menu opens for the selection, then the item.</summary>
+    Friend Sub RunCommand(ByVal f As frmMAIN, ByVal item As ToolStripMenuItem)
+        f.menuTools.PerformClick()
+        f.cmPopUp.Close()
+        item.PerformClick()
         Pump()
     End Sub
 
@@ -107,8 +152,11 @@ Friend Module Ui
     End Sub
 
     ''' <summary>Until the test ends, the first open form that fits is handed to act (for modal dialogs).</summary>
+    Private ReadOnly answers As New List(Of Timer)
+
     Friend Sub Answer(ByVal fits As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         Dim t As New Timer With {.Interval = 50}
+        answers.Add(t)
         Dim seen As Form = Nothing
         AddHandler t.Tick, Sub()
                                Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso fits(x))
