@@ -497,7 +497,7 @@ Partial Public Class frmMAIN
         End If
 
         If FileType = FileTypes.MP3GZIP Then
-            RenameZipFileContents(sFilePath, sFilePath)
+            RenameZipFileContents(sFilePath, sFileName)
 
             ' Every file extracted into UnZipPath is moved into PlayPath under the play name with
             ' its own extension. Any old staged file is deleted first, and errors in either step

@@ -180,7 +180,7 @@ Friend Module Ui
     ''' <summary>Answers the next message box with the named button; the function gives the box's text.</summary>
     Friend Function AnswerMsgBox(ByVal button As String) As Func(Of String)
         Dim seen As String = Nothing
-        Answer(Function(f) f.GetType().Name.Contains("MessageBox"),
+        Answer(Function(f) f.GetType().Name.Contains("MessageBox") AndAlso AllControls(f).OfType(Of Button)().Any(Function(x) x.Text.Replace("&", "") = button),
                Sub(f)
                    ' Mono's message box draws its text itself: read it from the form's string fields.
                    seen = f.Text & " " & String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
