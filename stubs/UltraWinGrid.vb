@@ -376,6 +376,17 @@ Namespace Infragistics.Win.UltraWinGrid
             MyBase.Dispose(disposing)
         End Sub
 
+        Protected Overrides Sub OnCellPainting(ByVal e As DataGridViewCellPaintingEventArgs)
+            MyBase.OnCellPainting(e)
+            ' A check box column over text ("True"/"False"): Mono's check box cell draws only Booleans.
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn OrElse Not TypeOf e.Value Is String Then Exit Sub
+            e.PaintBackground(e.ClipBounds, True)
+            Dim box As New Rectangle(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2, 13, 13)
+            Dim checked As Boolean = String.Equals(CStr(e.Value), "True", StringComparison.OrdinalIgnoreCase)
+            ControlPaint.DrawCheckBox(e.Graphics, box, If(checked, ButtonState.Checked, ButtonState.Normal) Or ButtonState.Flat)
+            e.Handled = True
+        End Sub
+
         Protected Overrides Sub OnDataError(ByVal displayErrorDialogIfNoHandler As Boolean, ByVal e As DataGridViewDataErrorEventArgs)
             MyBase.OnDataError(False, e)
         End Sub

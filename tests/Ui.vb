@@ -19,16 +19,6 @@ Friend Module Ui
         modMain.bDDupSearch = False
         modWebServices.VersionCheck()
         Dim f As New frmMAIN
-        If Environment.GetEnvironmentVariable("DBG") IsNot Nothing Then
-            Dim t As New Timer With {.Interval = 1000}
-            AddHandler t.Tick, Sub()
-                                   IO.File.AppendAllText("/tmp/dbg.txt", String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType().Name & ":" & x.Visible & ":" & x.Text)) & vbLf)
-                                   For Each b In modMain.colBadFiles
-                                       IO.File.AppendAllText("/tmp/dbg.txt", "  " & b.Name & "=" & b.ErrorMessage & vbLf)
-                                   Next
-                               End Sub
-            t.Start()
-        End If
         f.Show()
         Pump()
         UseLicenceStandIn() ' again: LoadSettings' upgrade reloads the settings
