@@ -165,9 +165,8 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
+        ''' <summary>Setting DataSource has already bound, sorted and shown the selection.</summary>
         Public Sub DataBind()
-            ApplySort()
-            SyncSelection()
         End Sub
 
         Public Sub BeginUpdate()
