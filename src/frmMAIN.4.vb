@@ -463,6 +463,7 @@ Partial Public Class frmMAIN
 		' the name the file still has.
 		If RenameCurrentFile(sNewFileName) = True Then
 			SaveRowValues(0, True)
+			If My.Settings.AutoWriteMP3IDTags AndAlso (FileType = FileTypes.MP3 OrElse FileType = FileTypes.MP3G) Then WriteMP3IDTag(sFilePath)
 		Else
 			MsgBox("There was a problem renaming the file.  Check the file and try again.", MsgBoxStyle.Critical, "File Access Problem")
 		End If

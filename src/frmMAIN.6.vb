@@ -625,9 +625,9 @@ Partial Public Class frmMAIN
                             S = sDiscID
                     End Select
                     If bTrimFirst = True Then
-                        S = Mid(S, 1 + iTrimNumCharacters, Len(S) - iTrimNumCharacters)
+                        S = Mid(S, 1 + iTrimNumCharacters, Math.Max(0, Len(S) - iTrimNumCharacters))
                     Else
-                        S = Mid(S, 1, Len(S) - iTrimNumCharacters)
+                        S = Mid(S, 1, Math.Max(0, Len(S) - iTrimNumCharacters))
                     End If
                     S = Trim(S)
                     Select Case iTrimField
@@ -671,6 +671,7 @@ Partial Public Class frmMAIN
                      FPTs.SwapAT, FPTs.SwapAD, FPTs.SwapTD, FPTs.Trim
                     If RenameCurrentFile(AssembleFileName(TitleFormat, sArtist, sTitle, sDiscID)) = True Then
                         SaveRowValues(0, True)
+                        If My.Settings.AutoWriteMP3IDTags AndAlso (FileType = FileTypes.MP3 OrElse FileType = FileTypes.MP3G) Then WriteMP3IDTag(sFilePath)
                     Else
                         AddBadFile(sError, sOFilePath)
                         GoTo SkipFile

@@ -99,6 +99,8 @@ Module modMain
         ' Application.Run blocks until frmMAIN closes.
         modWebServices.VersionCheck()
         Application.EnableVisualStyles()
+        ' Mono ends Application.Run on an exception in an event handler; .NET shows its message and carries on.
+        AddHandler Application.ThreadException, Sub(sender, e) MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
         Application.Run(frmMAIN)
     End Sub
 

@@ -358,6 +358,26 @@ Public Class FieldCommandTests
     End Sub
 
     <Fact>
+    Public Sub TrimOfMoreCharactersThanAFieldHoldsEmptiesIt()
+        Dim dir As String = Nothing
+        Dim f = Start(dir, "SC1-01 - Abba - Mam", "SC2-02 - Abba - Waterloo")
+        Try
+            SelectRows(f, "SC1-01", "SC2-02")
+            Answer(Of frmTrim)(Sub(d)
+                                   d.ddlFirstLast.SelectedIndex = 1
+                                   d.ddlField.SelectedIndex = 1
+                                   d.nudNumCharacters.Value = 6
+                                   d.cmdOK.PerformClick()
+                               End Sub)
+            RunCommand(f, f.cmTrim)
+            Assert.Equal({"SC1-01 - Abba - ", "SC2-02 - Abba - Wa"}, Songs(dir))
+            Assert.False(f.panelProgress.Visible)
+        Finally
+            CloseMain(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CommitCPRenamesTheSafeNamedFilesAndClearsCP()
         Dim dir As String = Folder("CommitCP")
         MakeSong(dir, "sc1-01 - abba - waterloo")

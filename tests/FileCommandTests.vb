@@ -137,6 +137,39 @@ Public Class FileCommandTests
     End Sub
 
     <Fact>
+    Public Sub WithTheAutoWriteOptionChangeArtistAndEditWriteTheTags()
+        Dim f = StartMain()
+        Try
+            Dim dir As String = ImportSongs(f, "AutoTags", "SC1-01 - Abba - Waterloo")
+            SelectRows(f, "SC1-01")
+            RunCommand(f, f.cmMP3IDTagsWrite)
+            SelectRows(f, "SC1-01")
+            AnswerInput("Change Field", "Queen")
+            RunCommand(f, f.cmChangeArtist)
+            Assert.Equal("Abba", Tags(Path.Combine(dir, "SC1-01 - Queen - Waterloo.mp3")).ID3v23Tag.Artist)
+
+            Answer(Of frmOptions)(Sub(d)
+                                      d.cbAutoWriteMP3IDTags.Checked = True
+                                      d.cmdOK.PerformClick()
+                                  End Sub)
+            f.menuOptions.PerformClick()
+            SelectRows(f, "SC1-01")
+            AnswerInput("Change Field", "Muse")
+            RunCommand(f, f.cmChangeArtist)
+            Assert.Equal("Muse", Tags(Path.Combine(dir, "SC1-01 - Muse - Waterloo.mp3")).ID3v23Tag.Artist)
+            SelectRows(f, "SC1-01")
+            Answer(Of frmEditFile)(Sub(d)
+                                       d.txtTitle.Text = "Sos"
+                                       d.cmdOK.PerformClick()
+                                   End Sub)
+            RunCommand(f, f.cmEdit)
+            Assert.Equal("Sos", Tags(Path.Combine(dir, "SC1-01 - Muse - Sos.mp3")).ID3v23Tag.Title)
+        Finally
+            CloseMain(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CopyAndMoveTakeTheCdgAlongAndRefuseARootFolder()
         Dim f = StartMain()
         Try

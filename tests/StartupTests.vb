@@ -60,4 +60,18 @@ Public Class StartupTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SubMainShowsAnErrorFromAHandlerAndCarriesOn()
+        CloseMain(StartMain()) ' the test's folders and default settings
+        Dim shown = AnswerMsgBox("OK")
+        ' A real click on the empty list, then S: swapping with no row selected throws; after the message the window is still open.
+        Answer(Of frmMAIN)(Sub(m)
+                               Dim p = m.ugTitles.PointToScreen(New Drawing.Point(m.ugTitles.Width \ 2, m.ugTitles.Height \ 2))
+                               Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1 key s")
+                           End Sub)
+        Answer(Function(x) TypeOf x Is frmMAIN AndAlso shown() IsNot Nothing, Sub(x) x.Close())
+        modMain.Main()
+        Assert.NotEmpty(shown())
+    End Sub
+
 End Class
