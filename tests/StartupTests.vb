@@ -64,14 +64,18 @@ Public Class StartupTests
     Public Sub SubMainShowsAnErrorFromAHandlerAndCarriesOn()
         CloseMain(StartMain()) ' the test's folders and default settings
         Dim shown = AnswerMsgBox("OK")
-        ' A real click on the empty list, then S: swapping with no row selected throws; after the message the window is still open.
+        ' S posted to the empty list as the message loop gets a key (Mono's XplatUI): swapping with no row selected throws.
         Answer(Of frmMAIN)(Sub(m)
-                               Dim p = m.ugTitles.PointToScreen(New Drawing.Point(m.ugTitles.Width \ 2, m.ugTitles.Height \ 2))
-                               Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1 key s")
+                               Dim forms As Reflection.Assembly = GetType(Control).Assembly
+                               Dim msg As Type = forms.GetType("System.Windows.Forms.Msg")
+                               forms.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).
+                                   Invoke(Nothing, {m.ugTitles.Handle, [Enum].ToObject(msg, &H100), New IntPtr(CInt(Keys.S)), IntPtr.Zero})
                            End Sub)
-        Answer(Function(x) TypeOf x Is frmMAIN AndAlso shown() IsNot Nothing, Sub(x) x.Close())
+        ' After the message the window is still open (closed after 10 s in any case, so a fault fails the test and hangs nothing).
+        Dim deadline As Date = Now.AddSeconds(10)
+        Answer(Function(x) TypeOf x Is frmMAIN AndAlso (shown() IsNot Nothing OrElse Now > deadline), Sub(x) x.Close())
         modMain.Main()
-        Assert.NotEmpty(shown())
+        Assert.Contains("must be greater than or equal to 0", shown())
     End Sub
 
 End Class
