@@ -295,12 +295,21 @@ Namespace Infragistics.Win.UltraWinGrid
                 MyBase.OnMouseDown(e)
                 Exit Sub
             End If
+            Dim extended As Boolean = DisplayLayout.Override.SelectTypeRow = SelectType.Extended
+            ' Ctrl+click adds the row to the selection or takes it out (Mono's DataGridView clears the selection).
+            If extended AndAlso e.Button = MouseButtons.Left AndAlso hit.RowIndex >= 0 AndAlso (ModifierKeys And Keys.Control) <> 0 Then
+                Dim row As DataRow = View(hit.RowIndex).Row
+                SetSelected({row}, Not IsSelected(row))
+                Exit Sub
+            End If
             _userSelecting = True
             Try
                 MyBase.OnMouseDown(e)
             Finally
                 _userSelecting = False
             End Try
+            ' Single-row selection keeps only the clicked row (Mono's grid still extends it with Shift).
+            If Not extended AndAlso e.Button = MouseButtons.Left AndAlso hit.RowIndex >= 0 Then SetSelected({View(hit.RowIndex).Row}, True)
             If e.Button = MouseButtons.Left AndAlso hit.RowIndex >= 0 AndAlso DisplayLayout.Override.SelectTypeRow = SelectType.SingleAutoDrag Then
                 Dim sz As Size = SystemInformation.DragSize
                 _dragBox = New Rectangle(e.X - sz.Width \ 2, e.Y - sz.Height \ 2, sz.Width, sz.Height)
@@ -377,6 +386,15 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Protected Overrides Sub OnCellPainting(ByVal e As DataGridViewCellPaintingEventArgs)
             MyBase.OnCellPainting(e)
+            ' Text with "&": Mono draws it as a shortcut key's mark, so the cell draws its text as it is.
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso TypeOf e.FormattedValue Is String AndAlso CStr(e.FormattedValue).Contains("&") Then
+                e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
+                Dim selected As Boolean = (e.State And DataGridViewElementStates.Selected) <> 0
+                TextRenderer.DrawText(e.Graphics, CStr(e.FormattedValue), e.CellStyle.Font, e.CellBounds, If(selected, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor),
+                                      TextFormatFlags.NoPrefix Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+                e.Handled = True
+                Exit Sub
+            End If
             ' A check box column over text ("True"/"False"): Mono's check box cell draws only Booleans.
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn OrElse Not TypeOf e.Value Is String Then Exit Sub
             e.PaintBackground(e.ClipBounds, True)
