@@ -63,8 +63,6 @@ Public Class StartupTests
     <Fact>
     Public Sub SubMainShowsAnErrorFromAHandlerAndCarriesOn()
         CloseMain(StartMain()) ' the test's folders and default settings
-        ' A context menu an earlier test opened by code stays Mono's keyboard capture, which would take the key.
-        GetType(Application).GetField("keyboard_capture", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
         Dim shown = AnswerMsgBox("OK")
         ' S posted to the empty list as the message loop gets a key (Mono's XplatUI): swapping with no row selected throws.
         Answer(Of frmMAIN)(Sub(m)

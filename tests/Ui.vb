@@ -50,6 +50,9 @@ Friend Module Ui
             t.Dispose()
         Next
         answers.Clear()
+        ' A context menu opened by code stays Mono's keyboard capture after its window closes; it would take
+        ' the keys a later main window gets through its message loop.
+        GetType(Application).GetField("keyboard_capture", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
     End Sub
 
     ''' <summary>A key press on the control as Windows Forms delivers it (dialog keys, key preview, KeyDown).</summary>
