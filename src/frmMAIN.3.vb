@@ -268,6 +268,9 @@ Partial Public Class frmMAIN
     ''' Maximized.
     ''' </summary>
     Public Sub LoadFormSettings()
+        ' Mono centres a CenterScreen form after the Load handlers have run, which would undo the
+        ' saved place set below; .NET centres it before Load. Manual keeps the saved place.
+        Me.StartPosition = FormStartPosition.Manual
         If My.Settings.WindowMaximized Then
             Me.WindowState = FormWindowState.Maximized
         Else

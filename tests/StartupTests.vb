@@ -44,11 +44,13 @@ Public Class StartupTests
         f.menuFontSize12.PerformClick()
         f.cmSortTAD.PerformClick()
         f.menuKJMode.PerformClick()
+        f.WindowState = FormWindowState.Normal : f.Bounds = New Drawing.Rectangle(100, 80, 900, 600)
         CloseMain(f)
         Assert.False(File.Exists(modMain.ListXMLPath))
 
         f = StartMain(resetSettings:=False)
         Try
+            Assert.Equal(New Drawing.Rectangle(100, 80, 900, 600), f.Bounds)
             Assert.Equal(321, f.ugTitles.DisplayLayout.Bands(0).Columns("Artist").Width)
             Assert.Equal(12.0F, f.ugTitles.DisplayLayout.Override.CellAppearance.FontData.SizeInPoints)
             Assert.True(f.menuFontSize12.Checked)
