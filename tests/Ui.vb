@@ -45,7 +45,7 @@ Friend Module Ui
     Friend Sub CloseMain(ByVal f As frmMAIN)
         f.Close()
         Pump()
-        ' Answers a test left unused must not answer the next test's dialogs.
+        ' Answers that a test left unused must not answer the next test's dialogs.
         For Each t In answers
             t.Dispose()
         Next
@@ -144,9 +144,10 @@ Friend Module Ui
         Next
     End Sub
 
-    ''' <summary>Until the test ends, the first open form that fits is handed to act (for modal dialogs).</summary>
+    ''' <summary>The answer timers, disposed when the test closes the main window.</summary>
     Private ReadOnly answers As New List(Of Timer)
 
+    ''' <summary>Until the test ends, the first open form that fits is handed to act (for modal dialogs).</summary>
     Friend Sub Answer(ByVal fits As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         Dim t As New Timer With {.Interval = 50}
         answers.Add(t)
