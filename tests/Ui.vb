@@ -5,6 +5,10 @@ Friend Module Ui
 
     ''' <summary>Default settings and an empty list, then Sub Main's steps up to the shown main window.</summary>
     Friend Function StartMain(Optional ByVal resetSettings As Boolean = True, Optional ByVal prepare As Action = Nothing) As frmMAIN
+        ' The last test's window is garbage now: its fonts are freed here, not by the finalizer thread while this
+        ' one draws (a CI run once aborted in libgdiplus while it freed a font).
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If resetSettings Then Ui.ResetSettings()
         ' The program's folders sit beside the running program, here the test runner: use the test's own.
         modMain.PlayPath = Folder("TempPlay")
