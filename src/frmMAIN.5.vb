@@ -130,7 +130,14 @@ Partial Public Class frmMAIN
             ProgressBar1.Value = 0
             ' The maximum counts folders as well as files, but the bar only advances on files, so
             ' in folders with subfolders it stops short of full.
-            ProgressBar1.Maximum = dirInfo.GetFileSystemInfos.Length
+            Try
+                ProgressBar1.Maximum = dirInfo.GetFileSystemInfos.Length
+            Catch ex As Exception
+                ' A folder that cannot be read is reported and skipped.
+                AddBadFile("Error reading folder", dirInfo.FullName)
+                colDirs.Remove(1)
+                Continue Do
+            End Try
             panelProgress.Show()
             panelProgress.Refresh()
             Application.DoEvents()
@@ -575,7 +582,7 @@ ExitForm:
                             sDiscID = "!"
                         Else
                             sDiscID = Mid(sName, 1, iSP(1) - 1)
-                            sTitle = Mid(sName, iSP(1) + iSL, iSP(2) - (iSP(1) + iSL - 1))
+                            sTitle = Mid(sName, iSP(1) + iSL, iSP(2) - (iSP(1) + iSL))
                             sArtist = Mid(sName, iSP(2) + iSL)
                         End If
 
@@ -586,7 +593,7 @@ ExitForm:
                             sDiscID = "!"
                         Else
                             sArtist = Mid(sName, 1, iSP(1) - 1)
-                            sTitle = Mid(sName, iSP(1) + iSL, iSP(2) - (iSP(1) + iSL - 1))
+                            sTitle = Mid(sName, iSP(1) + iSL, iSP(2) - (iSP(1) + iSL))
                             sDiscID = Mid(sName, iSP(2) + iSL)
                         End If
 
@@ -597,7 +604,7 @@ ExitForm:
                             sDiscID = "!"
                         Else
                             sTitle = Mid(sName, 1, iSP(1) - 1)
-                            sArtist = Mid(sName, iSP(1) + iSL, iSP(2) - (iSP(1) + iSL - 1))
+                            sArtist = Mid(sName, iSP(1) + iSL, iSP(2) - (iSP(1) + iSL))
                             sDiscID = Mid(sName, iSP(2) + iSL)
                         End If
 
@@ -625,8 +632,8 @@ ExitForm:
                         End If
 
                     ' Disc ID and artist share the part before the single separator and are split
-                    ' at the first space after the first character; the title starts three
-                    ' characters past the separator, which is the width of " - ".
+                    ' at the first space after the first character; the title starts just past
+                    ' the separator.
                     Case TitleFormats.MP3G_D_AT
                         If iSepCount <> 1 Then
                             sTitle = sName
@@ -635,7 +642,7 @@ ExitForm:
                         Else
                             X = iSP(1)
                             sArtist = Mid(sName, 1, X - 1)
-                            sTitle = Mid(sName, X + 3)
+                            sTitle = Mid(sName, X + iSL)
                             For X = 2 To sArtist.Length - 1
                                 If Mid(sArtist, X, 1) = " " Then Exit For
                             Next

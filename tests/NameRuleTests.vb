@@ -42,7 +42,7 @@ Public Class NameRuleTests
     End Sub
 
     <Fact>
-    Public Sub StandardParsingCopesWithOtherSeparatorsAndMissingFields()
+    Public Sub ParsingCopesWithOtherSeparatorsAndMissingFields()
         GARRONO.My.MySettings.Default.AutoCaps = False
         Dim cases As New Dictionary(Of String, String()) From {
             {"AB12 - Song", {"AB12", "!", "Song"}},
@@ -56,6 +56,12 @@ Public Class NameRuleTests
         For Each kv In cases
             CallMain("ParseSong", TitleFormats.MP3G_Standard, kv.Key)
             Assert.Equal(kv.Value, {modMain.sDiscID, modMain.sArtist, modMain.sTitle})
+        Next
+        ' The other layouts with single dashes.
+        For Each kv In New Dictionary(Of TitleFormats, String) From {{TitleFormats.MP3G_DTA, "SC1-Waterloo-Abba"},
+                {TitleFormats.MP3G_ATD, "Abba-Waterloo-SC1"}, {TitleFormats.MP3G_TAD, "Waterloo-Abba-SC1"}, {TitleFormats.MP3G_D_AT, "SC1 Abba-Waterloo"}}
+            CallMain("ParseSong", kv.Key, kv.Value)
+            Assert.Equal({"SC1", "Abba", "Waterloo"}, {modMain.sDiscID, modMain.sArtist, modMain.sTitle})
         Next
         ' A layout that needs two separators leaves the whole name as the title.
         CallMain("ParseSong", TitleFormats.MP3G_ATD, "Abba - Waterloo")
