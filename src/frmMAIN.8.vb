@@ -120,7 +120,7 @@ Partial Public Class frmMAIN
         End If
 
         ' The maximum is the last index because the bar is set to X, which ends at Count - 1.
-        ProgressBar1.Maximum = ugTitles.Rows.Count - 1
+        ProgressBar1.Maximum = Math.Max(0, ugTitles.Rows.Count - 1)
 
         lblMessage.Text = "Sorting List..."
         lbl2.Text = ""
@@ -141,7 +141,7 @@ Partial Public Class frmMAIN
                 ' matches row 1 and row 3 matches neither.
                 Select Case X
                     Case 0
-                        If Not (ugTitles.Rows(X).Cells("Artist").Value = ugTitles.Rows(X + 1).Cells("Artist").Value _
+                        If ugTitles.Rows.Count = 1 OrElse Not (ugTitles.Rows(X).Cells("Artist").Value = ugTitles.Rows(X + 1).Cells("Artist").Value _
                                 And ugTitles.Rows(X).Cells("Title").Value = ugTitles.Rows(X + 1).Cells("Title").Value) Then
                             ugTitles.Rows(X).Cells("VisFlag").Value = False
                         Else
@@ -170,7 +170,7 @@ Partial Public Class frmMAIN
                         ' Mid(..., 1, 2) takes the first two characters of DiscID, so AB123 and
                         ' AB456 share a prefix while AB123 and AC123 do not, and in the second
                         ' case the rows are not duplicates even with equal artist and title.
-                        If Not (ugTitles.Rows(X).Cells("Artist").Value = ugTitles.Rows(X + 1).Cells("Artist").Value _
+                        If ugTitles.Rows.Count = 1 OrElse Not (ugTitles.Rows(X).Cells("Artist").Value = ugTitles.Rows(X + 1).Cells("Artist").Value _
                                 And ugTitles.Rows(X).Cells("Title").Value = ugTitles.Rows(X + 1).Cells("Title").Value _
                                     And (Mid(ugTitles.Rows(X).Cells("DiscID").Value, 1, 2) = _
                                         Mid(ugTitles.Rows(X + 1).Cells("DiscID").Value, 1, 2))) Then

@@ -93,6 +93,15 @@ Public Class MainWindowTests
         MakeSong(dir, "ZZ9-09 - Queen - Innuendo")
         Dim f = StartMain()
         Try
+            ' An empty list, then a single song: no duplicates.
+            Answer(Of frmSearchFilter)(Sub(d) d.cmdOK.PerformClick())
+            Press(f.ugTitles, Keys.F3)
+            Assert.Equal("Visible: 0", f.lblVisible.Text)
+            ImportSongs(f, "OneSong", "SC1-01 - Abba - Waterloo")
+            Answer(Of frmSearchFilter)(Sub(d) d.cmdOK.PerformClick())
+            Press(f.ugTitles, Keys.F3)
+            Assert.Equal("Visible: 0", f.lblVisible.Text)
+
             Import(f, dir)
             Answer(Of frmSearchFilter)(Sub(d) d.cmdOK.PerformClick())
             Press(f.ugTitles, Keys.F3)
