@@ -69,6 +69,7 @@ Partial Class frmAppend
         '
         'ddlField
         '
+        Me.ddlField.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ddlField.FormattingEnabled = True
         Me.ddlField.Items.AddRange(New Object() {"Artist", "Title", "DiscID"})
         Me.ddlField.Location = New System.Drawing.Point(50, 145)

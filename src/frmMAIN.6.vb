@@ -364,12 +364,12 @@ Partial Public Class frmMAIN
                             Case FileTypes.MP3GZIP
                                 'write to the ID Tag, then create the new zip file
                                 RenameCurrentFile(sFileName)
-                                UnZipFile(sFilePath)
+                                If Not UnZipFile(sFilePath) Then Throw New IOException("Problem unzipping file")
                                 WriteMP3IDTag(GetMP3FileInUnzipPath)
                                 Dim FilestoZip(1) As String
                                 FilestoZip(0) = UnZipPath & "\" & sFileName & ".mp3"
                                 FilestoZip(1) = UnZipPath & "\" & sFileName & ".cdg"
-                                CreateZipFile(sFilePath, True, FilestoZip)
+                                If Not CreateZipFile(sFilePath, True, FilestoZip) Then Throw New IOException("Error creating zip file")
                             Case Else
                                 GoTo SkipFile
                         End Select

@@ -56,8 +56,8 @@ Partial Public Class frmMAIN
     ''' <summary>
     ''' Loads the module-level track fields that the rename, tag, copy and play methods use. With
     ''' isSelectedRowIndex, RowNum counts only selected rows, so 0 is the first selected row;
-    ''' otherwise it counts all grid rows. sEXT is always taken as the last three characters of
-    ''' FullPath, lowercased. For example "D:\K\Song.MP3" gives "mp3".
+    ''' otherwise it counts all grid rows. sEXT is always taken as the extension of
+    ''' FullPath without its dot, lowercased. For example "D:\K\Song.MP3" gives "mp3".
     ''' </summary>
     Private Sub GetRowValues(ByVal RowNum As Int32, ByVal isSelectedRowIndex As Boolean)
         If isSelectedRowIndex Then
@@ -84,7 +84,7 @@ Partial Public Class frmMAIN
             FileType = CType(ugTitles.Rows(RowNum).Cells("iFileType").Value, FileTypes)
         End If
         'Always set these
-        sEXT = LCase(Mid(sFilePath, Len(sFilePath) - 2, 3))
+        sEXT = LCase(Mid(Path.GetExtension(sFilePath), 2))
     End Sub
 
     ''' <summary>
@@ -185,7 +185,13 @@ Partial Public Class frmMAIN
                     sCDGNewPath = sNewFullPath
                     Mid$(sCDGNewPath, Len(sCDGNewPath) - 2, 3) = "cdg"
 
-                    Rename(sCDGFullPath, sCDGNewPath)
+                    Try
+                        Rename(sCDGFullPath, sCDGNewPath)
+                    Catch ex As Exception
+                        ' The .mp3 goes back to its old name, so the fields still fit both files.
+                        Rename(sNewFullPath, sFilePath)
+                        Throw
+                    End Try
 
                 Case FileTypes.MP3GZIP
                     ' The zip route leaves the fields untouched when RenameZipFile reports
@@ -310,10 +316,10 @@ Partial Public Class frmMAIN
         End If
 
         'Add track number to album
-        If FileType = FileTypes.MP3G And sDiscID.Length > 0 Then
+        If FileType = FileTypes.MP3G And sDiscID.Length > 0 And (Trim(t.ID3v23Tag.Album).Length > 0 Or Trim(t.ID3v1Tag.Album).Length > 0) Then
             ' This reverses WriteMP3IDTag's split: album "SC8123" with track 5 becomes
-            ' "SC8123-05", a one-digit track being zero-padded. It applies to whatever sDiscID
-            ' holds at this point.
+            ' "SC8123-05", a one-digit track being zero-padded. It applies only when sDiscID
+            ' holds an album read from the tags.
             If Trim(CType(t.ID3v23Tag.TrackNum, String)).Length > 0 Then
                 If Trim(CType(t.ID3v23Tag.TrackNum, String)).Length = 1 Then
                     sDiscID &= "-" & "0" & Trim(CType(t.ID3v23Tag.TrackNum, String))
@@ -361,6 +367,9 @@ Partial Public Class frmMAIN
                                         System.IO.File.Delete(sTags(0))
                                         System.IO.File.Delete(sTags(1))
                                     End If
+                                Else
+                                    sError = "Error creating zip file"
+                                    Return False
                                 End If
 
                                 sFilePath = sZip
@@ -467,7 +476,7 @@ Partial Public Class frmMAIN
 
     ''' <summary>
     ''' Stages the first selected grid row in PlayPath and returns the path of its audio file, or ""
-    ''' when unzipping fails. With a singer name the staged name is "Singer ~ Title - Artist [first
+    ''' when unzipping or copying fails. With a singer name the staged name is "Singer ~ Title - Artist [first
     ''' two DiscID characters]". For example "Jane ~ Bohemian Rhapsody - Queen [SC]" comes from
     ''' DiscID "SC8123-05". Without a singer, sFileName is used.
     ''' </summary>
@@ -549,17 +558,17 @@ Partial Public Class frmMAIN
                 End If
 
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Play Aborted")
+                Return ""
             End Try
 
         End If
 
-        ' Built even when the copy above failed, because that exception is swallowed.
         sPathReturn = PlayPath & "\" & sPlayFileName & sFileExt
 
         'Strip tags if necessary
         'This prevents a Play Stopped error thown by Power KJ Player
-        If sFileExt = ".mp3" And SingerName <> "" Then
+        If LCase(sFileExt) = ".mp3" And SingerName <> "" Then
             Dim t As UltraID3
             t = New UltraID3
 

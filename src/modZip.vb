@@ -105,9 +105,12 @@ Module modZip
                             End If
                         End If
                     Next
-                    ' CreateZipFile deletes the original archive first. Its result is not checked
-                    ' here.
-                    CreateZipFile(ZipFilePath, True, FilesToZip)
+                    ' Without an audio file, or when zipping fails, the original archive stays as
+                    ' it was and the failed rebuild is reported.
+                    If FilesToZip(0) = "" OrElse Not CreateZipFile(ZipFilePath, True, FilesToZip) Then
+                        ErrorCount = ErrorCount + 1
+                        ZipErrorText = ZipErrorText & "Error #" & ErrorCount.ToString & " - Zip failed to rebuild for timestamp error fix." & vbCrLf
+                    End If
                 Else
                     ErrorCount = ErrorCount + 1
                     ZipErrorText = ZipErrorText & "Error #" & ErrorCount.ToString & " - Zip failed to unzip for timestamp error fix." & vbCrLf
@@ -135,11 +138,10 @@ Module modZip
         'Remove anything in unzip dir root
         If Unzipdir.GetFiles.GetLength(0) > 0 Then
             Try
-                ' Failures here are ignored, so leftover files may remain beside the newly
-                ' extracted ones.
+                ' Leftover files would be taken for the newly extracted ones.
                 Kill(UnZipPath & "\*.*")
             Catch ex As Exception
-                'Do Nothing and hope its okay
+                Return False
             End Try
         End If
 
@@ -196,9 +198,10 @@ Module modZip
 
         Try
             If IO.File.Exists(ZipFileFullPath) Then
-                ' The existing archive is deleted whatever OverwriteExisting says. Delete failures
-                ' are ignored.
-                Kill(ZipFileFullPath)
+                ' The existing archive is set aside whatever OverwriteExisting says, and deleted
+                ' once the new one is made. Failures here are ignored.
+                IO.File.Delete(ZipFileFullPath & ".old")
+                IO.File.Move(ZipFileFullPath, ZipFileFullPath & ".old")
             End If
         Catch ex As Exception
             'Do Nothing
@@ -206,9 +209,12 @@ Module modZip
 
         Try
             Xceed.Zip.QuickZip.Zip(ZipFileFullPath, OverwriteExisting, False, False, FilesToAdd)
+            IO.File.Delete(ZipFileFullPath & ".old")
             Windows.Forms.Application.DoEvents()
             Return True
         Catch ex As Exception
+            ' A failed zip puts the original archive back.
+            If IO.File.Exists(ZipFileFullPath & ".old") Then IO.File.Move(ZipFileFullPath & ".old", ZipFileFullPath)
             Return False
         End Try
 

@@ -94,10 +94,11 @@ Public Class FieldCommandTests
     <Fact>
     Public Sub AFileDeletedBehindTheProgramsBackIsReportedWhileTheOthersGoOn()
         Dim dir As String = Nothing
-        Dim f = Start(dir, "SC1-01 - Abba - Waterloo", "SC2-02 - Blur - Song 2")
+        Dim f = Start(dir, "SC1-01 - Abba - Waterloo", "SC2-02 - Blur - Song 2", "SC3-03 - Zz Top - Legs")
         Try
             File.Delete(Path.Combine(dir, "SC1-01 - Abba - Waterloo.mp3"))
-            SelectRows(f, "SC1-01", "SC2-02")
+            File.Delete(Path.Combine(dir, "SC3-03 - Zz Top - Legs.cdg"))
+            SelectRows(f, "SC1-01", "SC2-02", "SC3-03")
             AnswerInput("Change Field", "Queen")
             Dim listed As String = Nothing
             AnswerMsgBox("Yes")
@@ -107,7 +108,10 @@ Public Class FieldCommandTests
                                    End Sub)
             RunCommand(f, f.cmChangeArtist)
             Assert.Contains("SC1-01 - Abba - Waterloo.mp3   ERROR(File does not exist)", listed)
-            Assert.Equal({"SC2-02 - Queen - Song 2"}, Songs(dir))
+            ' A song whose .cdg is gone keeps its .mp3 name, as its row does.
+            Assert.Contains("SC3-03 - Zz Top - Legs.mp3   ERROR(", listed)
+            Assert.Equal({"SC2-02 - Queen - Song 2", "SC3-03 - Zz Top - Legs"}, Songs(dir))
+            Assert.Contains("SC3-03 - Zz Top - Legs", Column(f, "FileName"))
         Finally
             CloseMain(f)
         End Try
@@ -243,6 +247,15 @@ Public Class FieldCommandTests
                                  End Sub)
             RunCommand(f, f.cmAppend)
             Assert.Equal({"SC1-01 - Abba & Friends - WaterLOO"}, Songs(dir))
+            ' A key typed in the field box picks the field; it types no text of its own.
+            SelectRows(f, "SC1-01")
+            Answer(Of frmAppend)(Sub(d)
+                                     d.txtAppend.Text = "!"
+                                     Press(d.ddlField, Keys.T, "T"c)
+                                     d.cmdOK.PerformClick()
+                                 End Sub)
+            RunCommand(f, f.cmAppend)
+            Assert.Equal({"SC1-01 - Abba & Friends - WaterLOO!"}, Songs(dir))
         Finally
             CloseMain(f)
         End Try

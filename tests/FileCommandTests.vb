@@ -173,9 +173,13 @@ Public Class FileCommandTests
     Public Sub CopyAndMoveTakeTheCdgAlongAndRefuseARootFolder()
         Dim f = StartMain()
         Try
-            Dim dir As String = ImportSongs(f, "CopyMove", "SC1-01 - Abba - Waterloo", "SC2-02 - Blur - Song 2")
+            Dim dir As String = Folder("CopyMove")
+            MakeSong(dir, "SC1-01 - Abba - Waterloo")
+            MakeSong(dir, "SC2-02 - Blur - Song 2")
+            File.WriteAllBytes(Path.Combine(dir, "SC3-03 - Abba - Sos.flac"), {1})
+            Import(f, dir)
             Dim copyTo As String = Folder("CopyTo"), moveTo As String = Folder("MoveTo")
-            SelectRows(f, "SC1-01")
+            SelectRows(f, "SC1-01", "SC3-03")
             Dim refusal = AnswerMsgBox("OK")
             AnswerFolder(f.FolderBrowserDialog1, "/")
             Answer(Function(x) x.Text = "Browse For Folder" AndAlso refusal() IsNot Nothing,
@@ -187,15 +191,17 @@ Public Class FileCommandTests
             Assert.Contains("root of a drive", refusal())
             Assert.Equal({"SC1-01 - Abba - Waterloo"}, Songs(copyTo))
             Assert.True(File.Exists(Path.Combine(copyTo, "SC1-01 - Abba - Waterloo.cdg")))
-            Assert.Equal(2, f.ugTitles.Rows.Count)
+            Assert.True(File.Exists(Path.Combine(copyTo, "SC3-03 - Abba - Sos.flac")))
+            Assert.Equal(3, f.ugTitles.Rows.Count)
 
-            SelectRows(f, "SC2-02")
+            SelectRows(f, "SC2-02", "SC3-03")
             AnswerFolder(f.FolderBrowserDialog1, moveTo)
             RunCommand(f, f.cmMoveFiles)
             Assert.Equal({"SC2-02 - Blur - Song 2"}, Songs(moveTo))
             Assert.True(File.Exists(Path.Combine(moveTo, "SC2-02 - Blur - Song 2.cdg")))
             Assert.Equal({"SC1-01 - Abba - Waterloo"}, Songs(dir))
             Assert.False(File.Exists(Path.Combine(dir, "SC2-02 - Blur - Song 2.cdg")))
+            Assert.True(File.Exists(Path.Combine(moveTo, "SC3-03 - Abba - Sos.flac")))
             Assert.Equal({"SC1-01"}, Column(f, "DiscID"))
             Assert.Equal("Total: 1", f.lblTotal.Text)
         Finally
@@ -288,6 +294,24 @@ Public Class FileCommandTests
             Assert.True(File.Exists(Path.Combine(dir, "Song 2 - Blur - SC2-02.cdg")))
             Assert.False(File.Exists(Path.Combine(dir, "SC2-02 - Blur - Song 2.zip")))
             Assert.Equal({"T - A - D", "T - A - D"}, Column(f, "TitleFormat"))
+            Assert.Equal({"MP3+G", "MP3+G"}, Column(f, "FileType"))
+
+            ' Zipping a song whose .cdg is gone is reported; its row stays MP3+G.
+            File.Delete(Path.Combine(dir, "Song 2 - Blur - SC2-02.cdg"))
+            SelectRows(f, "SC2-02")
+            Answer(Of frmExport)(Sub(d)
+                                     d.ddlFileType.SelectedIndex = 1
+                                     d.cmdOK.PerformClick()
+                                 End Sub)
+            AnswerMsgBox("Yes")
+            Dim listed As String = Nothing
+            Answer(Of frmBadFiles)(Sub(d)
+                                       listed = d.txtFiles.Text
+                                       d.cmdClose.PerformClick()
+                                   End Sub)
+            RunCommand(f, f.cmExportConvert)
+            Assert.Contains("Song 2 - Blur - SC2-02.mp3   ERROR(", listed)
+            Assert.False(File.Exists(Path.Combine(dir, "Song 2 - Blur - SC2-02.zip")))
             Assert.Equal({"MP3+G", "MP3+G"}, Column(f, "FileType"))
         Finally
             CloseMain(f)

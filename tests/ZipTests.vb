@@ -1,3 +1,4 @@
+Imports System.IO.Compression
 Imports GARRONO
 
 ''' <summary>modZip's rules for MP3+G zips, on zips the tests make.</summary>
@@ -11,6 +12,14 @@ Public Class ZipTests
         Assert.Contains("2 or more files with the same extension", modZip.ZipTest(MakeZip(Path.Combine(dir, "two.zip"), "a.mp3", "b.mp3", "a.cdg")))
         Assert.Contains("subdirectory", modZip.ZipTest(MakeZip(Path.Combine(dir, "folder.zip"), "sub/", "a.mp3", "a.cdg")))
         Assert.NotEqual("", modZip.ZipTest(Path.Combine(dir, "missing.zip")))
+        ' Old timestamps are fixed by rebuilding the zip; one without an .mp3 or .wma cannot be, and keeps its files.
+        modMain.UnZipPath = Folder("TempUnZip")
+        Dim old As String = MakeZip(Path.Combine(dir, "old.zip"), "a.ogg", "a.cdg")
+        Using zip As ZipArchive = ZipFile.Open(old, ZipArchiveMode.Update)
+            zip.Entries.ToList().ForEach(Sub(e) e.LastWriteTime = New DateTimeOffset(1984, 1, 1, 0, 0, 0, TimeSpan.Zero))
+        End Using
+        Assert.Contains("rebuild", modZip.ZipTest(old))
+        Assert.Equal({"a.cdg", "a.ogg"}, ZipEntries(old))
     End Sub
 
     <Fact>
