@@ -36,12 +36,12 @@ Public Class frmEditFile
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 
         If TitleFormat = TitleFormats.MP3_AT Or TitleFormat = TitleFormats.MP3_TA Then
-            If txtArtist.Text = "" Or txtTitle.Text = "" Then
+            If Trim(txtArtist.Text) = "" Or Trim(txtTitle.Text) = "" Then
                 MsgBox("You must enter a value for every field", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Human Error")
                 Exit Sub
             End If
         Else
-            If txtDiscID.Text = "" Or txtArtist.Text = "" Or txtTitle.Text = "" Then
+            If Trim(txtDiscID.Text) = "" Or Trim(txtArtist.Text) = "" Or Trim(txtTitle.Text) = "" Then
                 MsgBox("You must enter a value for every field", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Human Error")
                 Exit Sub
             End If

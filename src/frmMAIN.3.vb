@@ -101,14 +101,16 @@ Partial Public Class frmMAIN
             lblMessage.Text = "Saving List..." : lbl2.Text = "Please wait..."
             ProgressBar1.Value = 0 : ProgressBar1.Style = ProgressBarStyle.Marquee : panelProgress.Show()
             Application.DoEvents()
-            ' Any exception from deleting or writing is swallowed. A failed save shows no message,
-            ' and the close still goes on to save settings and exit.
+            ' The old list is replaced only once the new one is written. A failed save shows its
+            ' message, and the close still goes on to save settings and exit.
             Try
+                dtFiles.WriteXml(ListXMLPath & ".new")
                 If File.Exists(ListXMLPath) Then Kill(ListXMLPath)
                 Application.DoEvents()
-                dtFiles.WriteXml(ListXMLPath)
+                File.Move(ListXMLPath & ".new", ListXMLPath)
                 panelProgress.Hide()
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "List Not Saved")
             End Try
         End If
         ' SaveFormSettings only assigns values to My.Settings in memory. My.Settings.Save must

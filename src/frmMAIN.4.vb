@@ -304,7 +304,8 @@ Partial Public Class frmMAIN
 			' Single quotes are doubled, so don't becomes don''t and cannot end the quoted literal
 			' early. Splitting on single spaces means two adjacent spaces yield an empty word,
 			' whose clauses read LIKE '%%'.
-			fields = Replace(txtSearch.Text, "'", "''").Split(" "c)
+			' Brackets and the wildcards * and % are bracketed, so they match as themselves.
+			fields = RegularExpressions.Regex.Replace(Replace(txtSearch.Text, "'", "''"), "[\[\]*%]", "[$0]").Split(" "c)
 
 			For i As Integer = fields.GetLowerBound(0) To fields.GetUpperBound(0)
 				' Parentheses are added only for two or more words, keeping each word's OR group

@@ -116,6 +116,7 @@ Module modTextManipulation
         Dim sOutPut As String = "", sFirst As String = "", sSecond As String = ""
         Dim i As Integer
 
+        If Artist = "" Then Return Artist
         For i = 1 To Artist.Length
             If Mid(Artist, i, 1) = " " Then
                 iSpaceCount += 1

@@ -21,9 +21,11 @@ Module modUtils
             ' so callers cannot tell a failed request from an empty page.
             Return ""
         End Try
-        Dim responseReader As StreamReader = New StreamReader(MyResponse.GetResponseStream)
         ' Only GetResponse is guarded, so a failure while reading the body reaches the caller.
-        Return responseReader.ReadToEnd
+        ' Closing the reader closes the response.
+        Using responseReader As StreamReader = New StreamReader(MyResponse.GetResponseStream)
+            Return responseReader.ReadToEnd
+        End Using
     End Function
 
     Friend Function FileExists(ByVal FileFullPath As String) As Boolean
