@@ -210,9 +210,9 @@ Partial Public Class frmMAIN
 
 #End Region
 
-#Region " Complexity Override"
+#Region " Toolbar"
 
-	Private Sub menurensaTia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuiCroons.Click
+	Private Sub menuiCroons_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuiCroons.Click
 		Process.Start("http://www.rensaTia.com")
 	End Sub
 

@@ -4,7 +4,7 @@ Public Class frmTrim
     ''' Clears any earlier cancel so a fresh show starts uncancelled, and preselects "First" and
     ''' "Artist" so OK never reads an index of -1.
     ''' </summary>
-    Private Sub frmSearchFilter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTrim_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cancelled = False
 
         ddlFirstLast.SelectedIndex = 0
