@@ -159,7 +159,7 @@ Partial Public Class frmMAIN
     ''' </summary>
     Private Function RenameCurrentFile(ByVal NewName As String) As Boolean
         Dim fieCurrentFile As FileInfo
-        Dim sNewName As String, sNewFullPath As String, sCDGName As String, sCDGFullPath As String, sCDGNewPath As String
+        Dim sNewName As String, sNewFullPath As String, sCDGFullPath As String, sCDGNewPath As String
 
         sError = ""
 
@@ -178,7 +178,6 @@ Partial Public Class frmMAIN
                     ' MP3+G keeps its graphics in a sibling .cdg with the same base name. Both
                     ' paths are made by replacing the last three characters, so "D:\K\old.cdg"
                     ' goes to "D:\K\SC01 - A - T.cdg".
-                    sCDGName = NewName & ".cdg"
                     sCDGFullPath = sFilePath
                     Mid$(sCDGFullPath, Len(sCDGFullPath) - 2, 3) = "cdg"
 
@@ -378,8 +377,6 @@ Partial Public Class frmMAIN
                         Select Case NewType
                             Case FileTypes.MP3G
                                 fie = New FileInfo(sFilePath)
-                                sTags(0) = sFileName & ".mp3"
-                                sTags(1) = sFileName & ".cdg"
                                 ' Extraction goes into the zip's own folder. The extracted files
                                 ' are then renamed from the sOldFileName base to sFileName, and
                                 ' errors from either rename are ignored.

@@ -89,7 +89,6 @@ Partial Public Class frmMAIN
                 e.Handled = True
             End If
         End If
-        If ugTitles.Selected.Rows.Count = 0 Then Exit Sub
 
     End Sub
     ''' <summary>

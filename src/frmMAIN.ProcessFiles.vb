@@ -9,7 +9,6 @@ Partial Public Class frmMAIN
         Dim ff As New frmFieldSplitter
         Dim fm As New frmFieldMover
         Dim SpaceCharacter As String = ""
-        Dim myBadFile As New BadFile
 
         LastCommand = PT
         colBadFiles.Clear()
@@ -256,7 +255,6 @@ Partial Public Class frmMAIN
                         End If
                     End If
                 Case FPTs.Delete
-                    Dim TempString As String = sOFilePath
                     Dim TempPath As String
 
                     Try
@@ -264,7 +262,6 @@ Partial Public Class frmMAIN
                         If FileType = FileTypes.MP3G Then
                             TempPath = sFilePath
                             Mid(TempPath, Len(TempPath) - 2, 3) = "cdg"
-                            Mid(TempString, Len(TempString) - 2, 3) = "cdg"
                             File.Delete(TempPath)
                         End If
                     Catch myException As Exception
