@@ -481,7 +481,7 @@ Partial Public Class frmMAIN
         Dim sPlayFileName As String
         Dim sPathReturn As String
         Dim sFileExt As String
-        Dim sZipPath As String
+        Dim sCDGPath As String
         Dim dirZip As DirectoryInfo
         Dim fieCurrent As FileInfo
 
@@ -547,11 +547,11 @@ Partial Public Class frmMAIN
                 System.IO.File.Copy(sFilePath, PlayPath & "\" & sPlayFileName & sFileExt, True)
 
                 If FileType = FileTypes.MP3G Then
-                    sZipPath = sFilePath
+                    sCDGPath = sFilePath
                     ' The last four characters ".mp3" are replaced, so "D:\K\a.mp3" gives
                     ' "D:\K\a.cdg".
-                    Mid$(sZipPath, Len(sZipPath) - 3, 4) = ".cdg"
-                    System.IO.File.Copy(sZipPath, PlayPath & "\" & sPlayFileName & ".cdg", True)
+                    Mid$(sCDGPath, Len(sCDGPath) - 3, 4) = ".cdg"
+                    System.IO.File.Copy(sCDGPath, PlayPath & "\" & sPlayFileName & ".cdg", True)
                 End If
 
             Catch ex As Exception

@@ -13,7 +13,7 @@ Module modZip
         Dim LastFileExt As String = ""
         Dim CurFileExt As String = ""
         Dim FoundCDG As Boolean = False
-        Dim Found2000DateStamp As Boolean = False
+        Dim FoundOldDateStamp As Boolean = False
 
         Try
             Dim ZipArch As New Xceed.Zip.ZipArchive(New Xceed.FileSystem.DiskFile(ZipFilePath))
@@ -51,17 +51,17 @@ Module modZip
                         ' A creation, access or write time before 1 Jan 1985 on any file sets the
                         ' flag.
                         If File.CreationDateTime < New Date(1985, 1, 1) Then
-                            Found2000DateStamp = True
+                            FoundOldDateStamp = True
                         End If
                     End If
                     If File.HasLastAccessDateTime Then
                         If File.LastAccessDateTime < New Date(1985, 1, 1) Then
-                            Found2000DateStamp = True
+                            FoundOldDateStamp = True
                         End If
                     End If
                     If File.HasLastWriteDateTime Then
                         If File.LastWriteDateTime < New Date(1985, 1, 1) Then
-                            Found2000DateStamp = True
+                            FoundOldDateStamp = True
                         End If
                     End If
                 Else
@@ -82,7 +82,7 @@ Module modZip
         End Try
 
 
-        If Found2000DateStamp = True Then
+        If FoundOldDateStamp = True Then
             ' Repacking only happens when nothing else was reported, including exceptions.
             If ZipErrorText = "" Then
                 If UnZipFile(ZipFilePath) Then
