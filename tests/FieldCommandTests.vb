@@ -1,6 +1,6 @@
 Imports GARRONO
 
-''' <summary>Jobs 16, 19-30, 32, 36 and F4: the field commands rename every selected file and update the grid.</summary>
+''' <summary>The field commands and F4 rename every selected file and update the grid.</summary>
 Public Class FieldCommandTests
 
     Private Shared Function Start(ByRef dir As String, ParamArray songs() As String) As frmMAIN

@@ -1,7 +1,7 @@
 Imports GARRONO
 Imports HundredMilesSoftware.UltraID3Lib
 
-''' <summary>Jobs 17, 18, 31, 33-35 and 37: play, tags, copy, move, delete, export/convert and problem files.</summary>
+''' <summary>Play, tags, copy, move, delete, export/convert and problem files.</summary>
 Public Class FileCommandTests
 
     ''' <summary>A command that ends in the desktop hand-off (Process.Start), which this machine cannot do.</summary>

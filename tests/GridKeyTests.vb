@@ -1,6 +1,6 @@
 Imports GARRONO
 
-''' <summary>Job 15: the grid's keys in Edit and KJ mode, and double-click.</summary>
+''' <summary>The grid's keys in Edit and KJ mode, and double-click.</summary>
 Public Class GridKeyTests
 
     ''' <summary>A key that may end in the desktop hand-off (Process.Start), which this machine cannot do.</summary>

@@ -1,6 +1,6 @@
 Imports GARRONO
 
-''' <summary>Job 3: Open Folder imports, parses, renames and lists media files.</summary>
+''' <summary>Open Folder imports, parses, renames and lists media files.</summary>
 Public Class ImportTests
 
     <Fact>

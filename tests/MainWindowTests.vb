@@ -1,6 +1,6 @@
 Imports GARRONO
 
-''' <summary>Jobs 4 to 12 and 14: view, mode, sort, searches and the toolbar dialogs.</summary>
+''' <summary>View, mode, sort, searches and the toolbar dialogs.</summary>
 Public Class MainWindowTests
 
     Private Shared Function ThreeSongs() As String

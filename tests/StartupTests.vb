@@ -1,6 +1,6 @@
 Imports GARRONO
 
-''' <summary>Jobs 1 and 2: start and close.</summary>
+''' <summary>Start and close.</summary>
 Public Class StartupTests
 
     <Fact>
