@@ -417,7 +417,11 @@ Namespace Infragistics.Win.UltraWinGrid
                 ColumnHeadersDefaultCellStyle.Font = f
             Else
                 DefaultCellStyle.Font = f
-                RowTemplate.Height = f.Height + 4
+                ' Mono draws no text in a row less than 8 pixels taller than its font; the rows already listed take the new height too.
+                RowTemplate.Height = f.Height + 8
+                For Each r As DataGridViewRow In MyBase.Rows
+                    r.Height = RowTemplate.Height
+                Next
             End If
         End Sub
     End Class
